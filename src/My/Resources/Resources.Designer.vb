@@ -1,0 +1,139 @@
+Option Strict On
+Option Explicit On
+
+Imports System
+
+Namespace My.Resources
+    
+    '''<summary>
+    '''  一个强类型的资源类，用于查找本地化的字符串等。
+    '''</summary>
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "4.0.0.0"),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute(),  _
+     Global.Microsoft.VisualBasic.HideModuleNameAttribute()>  _
+    Friend Module Resources
+        
+        Private resourceMan As Global.System.Resources.ResourceManager
+        
+        Private resourceCulture As Global.System.Globalization.CultureInfo
+        
+        '''<summary>
+        '''  返回此类使用的缓存的 ResourceManager 实例。
+        '''</summary>
+        <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
+        Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
+            Get
+                If Object.ReferenceEquals(resourceMan, Nothing) Then
+                    Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager(OwY3MnnCkqVEEYQjVh.yRPqgDoAFe6eD583L7.aTHi95QxhO(796), GetType(My.Resources.Resources).Assembly)
+                    resourceMan = temp
+                End If
+                Return resourceMan
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  使用此强类型资源类，为所有资源查找
+        '''  重写当前线程的 CurrentUICulture 属性。
+        '''</summary>
+        <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
+        Friend Property Culture() As Global.System.Globalization.CultureInfo
+            Get
+                Return resourceCulture
+            End Get
+            Set
+                resourceCulture = value
+            End Set
+        End Property
+        
+        '''<summary>
+        '''  查找 System.Drawing.Bitmap 类型的本地化资源。
+        '''</summary>
+        Friend ReadOnly Property main_shadow() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject(OwY3MnnCkqVEEYQjVh.yRPqgDoAFe6eD583L7.aTHi95QxhO(832), resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  查找 System.Drawing.Bitmap 类型的本地化资源。
+        '''</summary>
+        Friend ReadOnly Property 关闭_1() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject(OwY3MnnCkqVEEYQjVh.yRPqgDoAFe6eD583L7.aTHi95QxhO(858), resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  查找 System.Drawing.Bitmap 类型的本地化资源。
+        '''</summary>
+        Friend ReadOnly Property 关闭_2() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject(OwY3MnnCkqVEEYQjVh.yRPqgDoAFe6eD583L7.aTHi95QxhO(870), resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  查找 System.Drawing.Bitmap 类型的本地化资源。
+        '''</summary>
+        Friend ReadOnly Property 关闭_3() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject(OwY3MnnCkqVEEYQjVh.yRPqgDoAFe6eD583L7.aTHi95QxhO(882), resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  查找 System.Drawing.Bitmap 类型的本地化资源。
+        '''</summary>
+        Friend ReadOnly Property 关闭白色() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject(OwY3MnnCkqVEEYQjVh.yRPqgDoAFe6eD583L7.aTHi95QxhO(894), resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  查找 System.Drawing.Bitmap 类型的本地化资源。
+        '''</summary>
+        Friend ReadOnly Property 关闭白色_进入() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject(OwY3MnnCkqVEEYQjVh.yRPqgDoAFe6eD583L7.aTHi95QxhO(906), resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  查找 System.Drawing.Bitmap 类型的本地化资源。
+        '''</summary>
+        Friend ReadOnly Property 关闭红色() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject(OwY3MnnCkqVEEYQjVh.yRPqgDoAFe6eD583L7.aTHi95QxhO(924), resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  查找 System.Drawing.Bitmap 类型的本地化资源。
+        '''</summary>
+        Friend ReadOnly Property 空白底层() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject(OwY3MnnCkqVEEYQjVh.yRPqgDoAFe6eD583L7.aTHi95QxhO(936), resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  查找 System.Drawing.Bitmap 类型的本地化资源。
+        '''</summary>
+        Friend ReadOnly Property 空白底层_淡蓝() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject(OwY3MnnCkqVEEYQjVh.yRPqgDoAFe6eD583L7.aTHi95QxhO(948), resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+    End Module
+End Namespace
