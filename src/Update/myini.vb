@@ -24,7 +24,7 @@ Namespace Update
             tem1 = ipath
             GetPrivateProfileString(Section, AppName, lpdefault, temp, Len(temp), tem1)
             ' The API ends the value with a null character; only the text before it is returned.
-            GetINI = Left(temp, InStr(temp, Chr$(0)) - 1)
+            GetINI = Left(temp, InStr(temp, Chr(0)) - 1)
         End Function
 
         Function WriteINI(ByVal Section As String, ByVal AppName As String, ByVal lpdefault As String) As Long
