@@ -116,7 +116,7 @@ Public Class Form1
             If System.IO.File.Exists(pdir) = False Then
                 ' The last segment is the file name. Only the folders before it are built, one
                 ' level at a time.
-                Dim str() As String = pdir.Split("\"c)
+                Dim str() As String = pdir.Split("\"c, "/"c)
                 Dim ldir As String = String.Empty
                 For i As Integer = 0 To str.Length - 2
                     ldir = ldir & str(i).Trim & "\"
