@@ -8,10 +8,11 @@ Module Package
             writer.Write("2.0")
             writer.Write(CLng(paths.Length))
             For i As Integer = 0 To paths.Length - 1
-                writer.Write(CLng(Content(paths(i)).Length))
+                Dim data() As Byte = Content(paths(i))
+                writer.Write(CLng(data.Length))
                 writer.Write("entry " & (i + 1))
                 writer.Write(paths(i))
-                writer.Write(Content(paths(i)))
+                writer.Write(data)
             Next
             Return stream.ToArray()
         End Using
