@@ -68,6 +68,16 @@ Public Class UpdateJobTests
         Assert.Equal({folder}, Directory.GetFileSystemEntries(scratch))
     End Sub
 
+    ''' <summary>A file named "sub" stands where the entry needs a folder, so that entry cannot be written.</summary>
+    <Fact>
+    Public Sub ReportsAnEntryThatCannotBeWritten()
+        File.WriteAllText(Path.Combine(folder, "sub"), "a file, not a folder")
+        File.WriteAllBytes(Path.Combine(folder, "update.dat"), Package.Build("sub\b.txt", "a.txt"))
+        Start("update.dat")
+        WaitForWindow("更新失败，部分文件无法写入！")
+        Assert.Equal(Package.Content("a.txt"), File.ReadAllBytes(Path.Combine(folder, "a.txt")))
+    End Sub
+
     <Fact>
     Public Sub DamagedPackageWritesNothing()
         Dim bytes() As Byte = Package.Build("a.txt")

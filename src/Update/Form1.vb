@@ -154,6 +154,7 @@ Public Class Form1
                 Me.ProgressBar1.Value = i + 1
             Next
             Me.ProgressBar1.Value = 1
+            Dim shibai As Boolean = False
             For i As Long = 1 To zong
                 Application.DoEvents()
                 Label1.Text = "正在释放文件..." & CInt((i / zong) * 100).ToString & "%"
@@ -192,18 +193,23 @@ Public Class Form1
 
                     '创建新文件
                     Try
-                        Dim stream As System.IO.FileStream = System.IO.File.Create(target, UpFile.filelist(i).data.Length)
-                        stream.Write(UpFile.filelist(i).data, 0, UpFile.filelist(i).data.Length)
-                        stream.Close()
+                        Using stream As System.IO.FileStream = System.IO.File.Create(target)
+                            stream.Write(UpFile.filelist(i).data, 0, UpFile.filelist(i).data.Length)
+                            stream.Close()
+                        End Using
                     Catch ex As Exception
-
+                        shibai = True
                     End Try
                 End If
 
                 Me.ProgressBar1.Value = i + 1
             Next
 
-            Label1.Text = "更新完成！"
+            If shibai Then
+                Label1.Text = "更新失败，部分文件无法写入！"
+            Else
+                Label1.Text = "更新完成！"
+            End If
             Me.PngButton1.Enabled = True
             Me.Button1.Visible = True
         Else
