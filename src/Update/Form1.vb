@@ -26,12 +26,12 @@ Public Class Form1
     Private UpFile As UpDataList
     Private uded As UPDataStructure.ImportData = New UPDataStructure.ImportData
     Private lujing As String
-    Private Sub mouseup(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel1.MouseDown, Label6.MouseDown
+    Private Sub Panel1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel1.MouseDown, Label6.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
-            Me.mousedown()
+            Me.DragWindow()
         End If
     End Sub
-    Private Sub mousedown()
+    Private Sub DragWindow()
         Call ReleaseCapture()
         ' Capture is released first so that this press is handled like a press on the title bar,
         ' which lets the borderless window be dragged.
