@@ -24,7 +24,7 @@ Public Class Form1
         Public data() As Byte
     End Structure
     Private UpFile As UpDataList
-    Private uded As UPDataStructure.ImportData = New UPDataStructure.ImportData
+    Private packageReader As UPDataStructure.ImportData = New UPDataStructure.ImportData
     Private lujing As String
     Private Sub Panel1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel1.MouseDown, Label6.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
@@ -132,12 +132,12 @@ Public Class Form1
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ' The timer is stopped so the update runs only once.
         Timer1.Enabled = False
-        uded.IntLoad()
-        If uded.InPutData(lujing) = True Then
+        packageReader.IntLoad()
+        If packageReader.InPutData(lujing) = True Then
 
             Dim zong As Long = 0
-            zong = uded.GetZongTiaoShu
-            Me.UpFile.banbenhao = uded.GetBanBenHao()
+            zong = packageReader.GetZongTiaoShu
+            Me.UpFile.banbenhao = packageReader.GetBanBenHao()
             ReDim UpFile.filelist(zong)
 
             ' ProgressBar1.Minimum is 1, so the bar runs from 1 to zong + 1. For zong = 3, Maximum
@@ -150,7 +150,7 @@ Public Class Form1
                 Application.DoEvents()
                 ' Example: i = 1 and zong = 4 shows 25%.
                 Label1.Text = "正在提取数据..." & CInt((i / zong) * 100).ToString & "%"
-                uded.GetOneData(UpFile.filelist(i).size, UpFile.filelist(i).name, UpFile.filelist(i).path, UpFile.filelist(i).data, i)
+                packageReader.GetOneData(UpFile.filelist(i).size, UpFile.filelist(i).name, UpFile.filelist(i).path, UpFile.filelist(i).data, i)
                 Me.ProgressBar1.Value = i + 1
             Next
             Me.ProgressBar1.Value = 1
@@ -166,21 +166,21 @@ Public Class Form1
                             Kill(target)
                         End If
                     Catch ex As Exception
-                        Dim b_gg As Boolean = True
-                        Dim iii As Long = 0
+                        Dim retrying As Boolean = True
+                        Dim failures As Long = 0
                         ' The delete is retried while messages keep being pumped, up to 40000
                         ' failures. After that the loop gives up and the write below is still
                         ' tried.
-                        While (b_gg = True)
+                        While (retrying = True)
 
                             Application.DoEvents()
                             Try
                                 Kill(target)
-                                b_gg = False
+                                retrying = False
                             Catch exx As Exception
-                                iii = iii + 1
-                                If iii > 40000 Then
-                                    b_gg = False
+                                failures = failures + 1
+                                If failures > 40000 Then
+                                    retrying = False
                                 End If
                             End Try
 
