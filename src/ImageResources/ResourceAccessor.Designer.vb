@@ -74,7 +74,7 @@ Namespace ImageResources
         '<summary>
         '  Looks up a localized resource of type System.Drawing.Bitmap.
         '</summary>
-        Friend ReadOnly Property FourthBitmap() As System.Drawing.Bitmap
+        Friend ReadOnly Property ButtonPressedBitmap() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("Untitled", resourceCulture)
                 Return CType(obj,System.Drawing.Bitmap)
@@ -114,7 +114,7 @@ Namespace ImageResources
         '<summary>
         '  Looks up a localized resource of type System.Drawing.Bitmap.
         '</summary>
-        Friend ReadOnly Property EighthBitmap() As System.Drawing.Bitmap
+        Friend ReadOnly Property TitlePanelBitmap() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("chuot nen", resourceCulture)
                 Return CType(obj,System.Drawing.Bitmap)

@@ -93,7 +93,7 @@ Partial Class Form1
         'Panel1
         '
         Me.Panel1.BackColor = System.Drawing.Color.White
-        Me.Panel1.BackgroundImage = Global.ImageResources.ResourceAccessor.EighthBitmap()
+        Me.Panel1.BackgroundImage = Global.ImageResources.ResourceAccessor.TitlePanelBitmap()
         Me.Panel1.Controls.Add(Me.Label6)
         Me.Panel1.Controls.Add(Me.PngButton1)
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Top
@@ -118,7 +118,7 @@ Partial Class Form1
         '
         Me.PngButton1.BackColor = System.Drawing.Color.Transparent
         Me.PngButton1.BackgroundImage = Global.ImageResources.ResourceAccessor.ButtonBitmap()
-        Me.PngButton1.PressedImage = Global.ImageResources.ResourceAccessor.FourthBitmap()
+        Me.PngButton1.PressedImage = Global.ImageResources.ResourceAccessor.ButtonPressedBitmap()
         Me.PngButton1.CBtnButtonText = ""
         Me.PngButton1.HoverImage = Global.ImageResources.ResourceAccessor.ButtonHoverBitmap()
         Me.PngButton1.CBtnTextAlpha = 255
