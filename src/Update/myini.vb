@@ -18,20 +18,17 @@ Namespace Update
         End Sub
 
         Function GetINI(ByVal Section As String, ByVal AppName As String, ByVal lpdefault As String) As String
-            Dim temp As String, tem1 As String
+            Dim temp As String
             ' Gives the API a 5000-character buffer to fill; longer values come back truncated.
             temp = LSet(temp, 5000)
-            tem1 = ipath
-            GetPrivateProfileString(Section, AppName, lpdefault, temp, Len(temp), tem1)
+            GetPrivateProfileString(Section, AppName, lpdefault, temp, Len(temp), ipath)
             ' The API ends the value with a null character; only the text before it is returned.
             GetINI = Left(temp, InStr(temp, Chr(0)) - 1)
         End Function
 
         Function WriteINI(ByVal Section As String, ByVal AppName As String, ByVal lpdefault As String) As Long
-            Dim tem1 As String
-            tem1 = ipath
             ' Nonzero means the value was written, zero means the write failed.
-            WriteINI = WritePrivateProfileString(Section, AppName, lpdefault, tem1)
+            WriteINI = WritePrivateProfileString(Section, AppName, lpdefault, ipath)
         End Function
     End Class
 End Namespace
