@@ -17,18 +17,18 @@ Namespace Update
             ipath = p.Getinipath
         End Sub
 
-        Function GetINI(ByVal Section As String, ByVal AppName As String, ByVal lpdefault As String) As String
+        Function GetINI(ByVal Section As String, ByVal KeyName As String, ByVal lpdefault As String) As String
             Dim temp As String
             ' Gives the API a 5000-character buffer to fill; longer values come back truncated.
             temp = LSet(temp, 5000)
-            GetPrivateProfileString(Section, AppName, lpdefault, temp, Len(temp), ipath)
+            GetPrivateProfileString(Section, KeyName, lpdefault, temp, Len(temp), ipath)
             ' The API ends the value with a null character; only the text before it is returned.
             GetINI = Left(temp, InStr(temp, Chr(0)) - 1)
         End Function
 
-        Function WriteINI(ByVal Section As String, ByVal AppName As String, ByVal lpdefault As String) As Long
+        Function WriteINI(ByVal Section As String, ByVal KeyName As String, ByVal lpString As String) As Long
             ' Nonzero means the value was written, zero means the write failed.
-            WriteINI = WritePrivateProfileString(Section, AppName, lpdefault, ipath)
+            WriteINI = WritePrivateProfileString(Section, KeyName, lpString, ipath)
         End Function
     End Class
 End Namespace
