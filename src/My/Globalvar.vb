@@ -12,11 +12,9 @@ Namespace Update
   
     Public Class mypath
         Dim inipath As String
-        Dim apppath As String
         Public Sub New()
-            apppath = Application.StartupPath
             ' StartupPath has no trailing backslash, so one is added before the file name.
-            inipath = apppath & ("\Config.ini")
+            inipath = Application.StartupPath & "\Config.ini"
         End Sub
         Public Function Getinipath() As String
             Return inipath
